@@ -323,8 +323,9 @@ Public Class frmMain
 
         intRow = dgvData.CurrentCellAddress.Y + 1
         If dgvData.Rows.Count > intRow Then
-            blnSkip = True
-            dgvData(0, intRow).Selected = True
+            intWSearch = 1
+            dgvData.CurrentCell = dgvData(0, intRow)
+            intWSearch = 0
             strCode = dgvData.Rows(intRow).Cells(0).Value.ToString
             strName = dgvData.Rows(intRow).Cells(1).Value.ToString
             lbCode.Text = strCode
@@ -422,7 +423,7 @@ Public Class frmMain
 
             rtn = Get_Sys_ORCA2()
 
-            mnuHelpManual.Enabled = File.Exists(Get_AppPath() + "\manual.pdf")
+            mnuHelpManual.Enabled = File.Exists(Get_AppPath2() + "\manual.pdf")
             If strORCAIPAddress.Length = 0 Then
                 MessageBox.Show("ORCAの接続設定を行って下さい。", "初回起動", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 frmORCASetting2_2.ShowDialog(Me)
