@@ -31,7 +31,7 @@ Partial Class frmKaniPass
         '
         Me.lbMessage.Location = New System.Drawing.Point(12, 15)
         Me.lbMessage.Name = "lbMessage"
-        Me.lbMessage.Size = New System.Drawing.Size(440, 20)
+        Me.lbMessage.Size = New System.Drawing.Size(536, 20)
         Me.lbMessage.TabIndex = 0
         '
         'Label1
@@ -47,7 +47,7 @@ Partial Class frmKaniPass
         Me.txtPassword.ImeMode = System.Windows.Forms.ImeMode.Off
         Me.txtPassword.Location = New System.Drawing.Point(130, 49)
         Me.txtPassword.Name = "txtPassword"
-        Me.txtPassword.Size = New System.Drawing.Size(200, 22)
+        Me.txtPassword.Size = New System.Drawing.Size(290, 22)
         Me.txtPassword.TabIndex = 2
         '
         'Label2
@@ -62,12 +62,12 @@ Partial Class frmKaniPass
         '
         Me.lbMemberHP.Location = New System.Drawing.Point(12, 107)
         Me.lbMemberHP.Name = "lbMemberHP"
-        Me.lbMemberHP.Size = New System.Drawing.Size(440, 20)
+        Me.lbMemberHP.Size = New System.Drawing.Size(536, 20)
         Me.lbMemberHP.TabIndex = 5
         '
         'cmdRegister
         '
-        Me.cmdRegister.Location = New System.Drawing.Point(340, 45)
+        Me.cmdRegister.Location = New System.Drawing.Point(436, 45)
         Me.cmdRegister.Name = "cmdRegister"
         Me.cmdRegister.Size = New System.Drawing.Size(112, 30)
         Me.cmdRegister.TabIndex = 3
@@ -76,7 +76,7 @@ Partial Class frmKaniPass
         '
         'cmdTrial
         '
-        Me.cmdTrial.Location = New System.Drawing.Point(222, 140)
+        Me.cmdTrial.Location = New System.Drawing.Point(318, 140)
         Me.cmdTrial.Name = "cmdTrial"
         Me.cmdTrial.Size = New System.Drawing.Size(112, 34)
         Me.cmdTrial.TabIndex = 6
@@ -85,7 +85,7 @@ Partial Class frmKaniPass
         '
         'cmdEnd
         '
-        Me.cmdEnd.Location = New System.Drawing.Point(340, 140)
+        Me.cmdEnd.Location = New System.Drawing.Point(436, 140)
         Me.cmdEnd.Name = "cmdEnd"
         Me.cmdEnd.Size = New System.Drawing.Size(112, 34)
         Me.cmdEnd.TabIndex = 7
@@ -97,7 +97,7 @@ Partial Class frmKaniPass
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 15.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.cmdEnd
-        Me.ClientSize = New System.Drawing.Size(464, 186)
+        Me.ClientSize = New System.Drawing.Size(560, 186)
         Me.Controls.Add(Me.lbMessage)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.txtPassword)

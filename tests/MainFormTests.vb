@@ -94,8 +94,10 @@ Public Class MainFormTests
     End Sub
 
     Private Shared Function Shell(strCommand As String) As String
-        Dim psi As New ProcessStartInfo("bash", "-c """ + strCommand.Replace("""", "\""").Replace("$", "\$") + """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Dim psi As New ProcessStartInfo("bash") With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True}
         Using p As Process = Process.Start(psi)
+            p.StandardInput.Write(strCommand)
+            p.StandardInput.Close()
             Dim strOut As String = p.StandardOutput.ReadToEnd()
             p.WaitForExit()
             Return strOut

@@ -75,13 +75,13 @@ Namespace WakoDateTimePicker
             End Set
         End Property
 
-        ' A date the user picks ends the blank state.
-        Protected Overrides Sub OnValueChanged(e As EventArgs)
+        ' A date picked from the calendar ends the blank state, even the one it opened on.
+        Protected Overrides Sub OnCloseUp(e As EventArgs)
             If blnNoDate Then
                 blnNoDate = False
                 MyBase.Format = DateTimePickerFormat.Short
             End If
-            MyBase.OnValueChanged(e)
+            MyBase.OnCloseUp(e)
         End Sub
     End Class
 End Namespace
