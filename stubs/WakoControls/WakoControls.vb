@@ -75,13 +75,12 @@ Namespace WakoDateTimePicker
             End Set
         End Property
 
-        ' A date picked from the calendar ends the blank state, even the one it opened on.
-        Protected Overrides Sub OnCloseUp(e As EventArgs)
+        ' Opening the calendar ends the blank state, so the date then picked shows.
+        Private Sub WakoDateTimePicker_DropDown(sender As Object, e As EventArgs) Handles MyBase.DropDown
             If blnNoDate Then
                 blnNoDate = False
                 MyBase.Format = DateTimePickerFormat.Short
             End If
-            MyBase.OnCloseUp(e)
         End Sub
     End Class
 End Namespace
