@@ -169,7 +169,7 @@ Public Class frmMain
             If txtChokiNissu.Text.Trim().Length > 0 Then
                 strIntoData = decChokiNissu.ToString(CultureInfo.InvariantCulture)
             Else
-                strIntoData = txtChokiNissu.Text
+                strIntoData = "0"
             End If
 
 
@@ -447,7 +447,7 @@ Public Class frmMain
             rtn = Add_Generic_Data2CombBox(cmbGenericName)
 
         Catch ex As Exception
-            If ex.Message.IndexOf("接続の確立に失敗") > 0 Then
+            If ex.Message.IndexOf("接続の確立に失敗") >= 0 Then
                 MessageBox.Show("ORCAに接続できません。", "ORCA接続エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 NpgsqlConnOpen = False
             Else
@@ -605,7 +605,7 @@ Public Class frmMain
                             .Rows(intDataCount).Cells(8).Value = ""
                         End If
                         strData = NpgsqlDataRdr("yakkakjncd").ToString.Trim
-                        strData = strData.Substring(0, 4)
+                        If strData.Length > 4 Then strData = strData.Substring(0, 4)
                         strDataKubun = Get_YakkoName(strData)
                         .Rows(intDataCount).Cells(9).Value = strData + "-" + strDataKubun
 
@@ -761,6 +761,7 @@ Public Class frmMain
 
                 Application.DoEvents()
             Loop
+            textFile.Close()
 
         Catch ex As Exception
             Set_Yakko = 1

@@ -17,6 +17,7 @@ Public Class MainFormTests
         Put_IniString("ORCA", "User", "orca")
         Put_IniString("ORCA", "Password", "orca")
         Db("DELETE FROM tbl_tensuplus2 WHERE srycd <> '620000004'")
+        Db("DELETE FROM tbl_tensu WHERE srycd = '620000010'")
         watcher = New DialogWatcher()
     End Sub
 
@@ -111,6 +112,7 @@ Public Class MainFormTests
         Assert.Equal("620000001 620000002 620000003 620000004 620000005 620000006 620000007", Codes())
         Assert.Equal("結果  7件", frm.GroupBox2.Text)
         Assert.Equal("◎", RowOf("620000004").Cells(5).Value)
+        Db("INSERT INTO tbl_tensu VALUES ('620000010', '院内製剤散「見本」', 'ｲﾝﾅｲｾｲｻﾞｲｻﾝ', 1.00, 'ｇ', 0, 1, '', '99999999')")
 
         Dim conditions As (Setup As Action, Expected As String)() = {
             (Sub() frm.txtSCode.Text = "620000003", "620000003"),
@@ -128,7 +130,8 @@ Public Class MainFormTests
                                                 frm.txtSNissu1.Text = "20"
                                                 frm.txtSNissu2.Text = "40"
                                             End Sub, "620000004"),
-            (Sub() frm.cmbGenericName.Text = "2171022F1-【般】アムロジピン錠５ｍｇ", "620000001")}
+            (Sub() frm.cmbGenericName.Text = "2171022F1-【般】アムロジピン錠５ｍｇ", "620000001"),
+            (Sub() frm.txtSCode.Text = "620000010", "620000010")}
         For Each c In conditions
             For Each ctl As Control In frm.GroupBox1.Controls
                 If TypeOf ctl Is TextBox OrElse TypeOf ctl Is ComboBox Then ctl.Text = ""
@@ -138,6 +141,7 @@ Public Class MainFormTests
             frm.cmdSearch.PerformClick()
             Assert.Equal(c.Expected, Codes())
         Next
+        Assert.DoesNotContain("エラー発生", watcher.Captions)
     End Sub
 
     <Fact>
