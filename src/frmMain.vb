@@ -246,7 +246,7 @@ Public Class frmMain
         Else
 
             If cmbSDrugKubun.Text.Length > 0 Then
-                strCode = cmbSDrugKubun.Text.Split(CType("-", Char()))
+                strCode = cmbSDrugKubun.Text.Split("-"c)
                 If strCode.Length = 2 AndAlso Decimal.TryParse(strCode(0), decCode) Then
                     strWhere += " AND ykzkbn=" + decCode.ToString(CultureInfo.InvariantCulture)
                 End If
@@ -254,7 +254,7 @@ Public Class frmMain
 
             '区分で条件指定
             If cmbSMadoku.Text.Length > 0 Then
-                strCode = cmbSMadoku.Text.Split(CType("-", Char()))
+                strCode = cmbSMadoku.Text.Split("-"c)
                 If strCode.Length = 2 AndAlso Decimal.TryParse(strCode(0), decCode) Then
                     strWhere += " AND madokukbn=" + decCode.ToString(CultureInfo.InvariantCulture)
                 End If
@@ -262,7 +262,7 @@ Public Class frmMain
 
             '薬効の条件指定
             If cmbSYakko.Text.Length > 0 Then
-                strCode = cmbSYakko.Text.Split(CType("-", Char()))
+                strCode = cmbSYakko.Text.Split("-"c)
                 If strCode.Length = 2 Then
 
                     strYakko = Convert_Yakko_Where(strCode(0))
@@ -288,7 +288,7 @@ Public Class frmMain
             End If
 
             If cmbGenericName.Text.Length > 0 Then
-                strCode = cmbGenericName.Text.Split(CType("-", Char()))
+                strCode = cmbGenericName.Text.Split("-"c)
                 If strCode.Length = 2 Then
                     strWhere += " AND yakkakjncd Like '" + strCode(0).Replace("'", "''") + "%'"
                 End If
