@@ -33,8 +33,6 @@ Module basORCA_DrugMaster_Mente
     End Function
 
     Public Function Get_Sys() As Integer
-        Dim strPrivate As New System.Text.StringBuilder
-        strPrivate.Capacity = 256
         Dim strPrv2 As String = System.Windows.Forms.Application.StartupPath
         ' Adds a separator only when missing, before appending the executable name plus ".ini".
         If strPrv2.EndsWith("\") = False Then

@@ -55,7 +55,6 @@ Public Class frmMain
         Dim strDtPut As String
         Dim strDtPutORCA As String
         Dim strTimePutORCA As String
-        Dim strServer As String = ""
         Dim strItem As String
 
         Dim rtn As Integer
@@ -503,16 +502,13 @@ Public Class frmMain
 
         Dim rtn As Integer = 0
         Dim intRow As Integer = 0
-        Dim DRow, x, y As Integer
+        Dim DRow As Integer
         Dim strDataKubun As String
         Dim intDataCount As Integer = 0
         Dim strData As String = ""
 
         DRow = 0
-        x = 0
-        y = 0
         intRow = 0
-        DRow = 0
 
         Try
             Cursor.Current = Cursors.WaitCursor
