@@ -1,6 +1,6 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-''' <summary>The program's jobs, through frmMain as the program starts it, behind the trial dialog.</summary>
+''' <summary>What a user does in the program, through frmMain as the program starts it, behind the trial dialog.</summary>
 Public Class MainFormTests
     Implements IDisposable
 
