@@ -10,7 +10,6 @@ Public Class frmMain
 
 #Region "メンバー"
     Private intWSearch As Integer = 0  '検索時の居たら関数を抜ける
-    Private blnSkip As Boolean = False
 
 #End Region
 
@@ -359,11 +358,6 @@ Public Class frmMain
 
         '検索時は動作しないように
         If intWSearch = 1 Then
-            Exit Sub
-        End If
-
-        If blnSkip = True Then
-            blnSkip = False
             Exit Sub
         End If
 
